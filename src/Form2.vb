@@ -20,7 +20,7 @@ Public Class Form2
     ''' 0 while the trial is running, so Button1 only closes the form; 1 once it has ended, so
     ''' Button1 checks the key in TextBox1.
     ''' </summary>
-    Dim flag As Integer
+    Friend flag As Integer
     Private Sub Form2_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         On Error GoTo err1
         Const dtsiyou As Integer = 30   '試用期間を設定

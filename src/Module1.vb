@@ -63,4 +63,22 @@ Module Module1
     Public dt2 As Date
     Public dt3 As Date
 
+    ''' <summary>
+    ''' Shows Form2 until strfile holds the key, then the settings window Form4.
+    ''' </summary>
+    Public Sub Main()
+        StrDrct = GetCurrentDirectory()
+        FileConfg = IO.Path.Combine(StrDrct, "Settings.xml")
+        ' The first start writes today's date as strfile's first line: the day the trial begins.
+        If Not IO.File.Exists(strfile) Then IO.File.WriteAllText(strfile, Format(Today, "yyyy/MM/dd") & vbCrLf)
+        dt2 = CDate(IO.File.ReadAllLines(strfile)(0))
+        If Array.IndexOf(IO.File.ReadAllLines(strfile), strpass) < 0 Then
+            Dim frm As New Form2
+            Application.Run(frm)
+            ' Form2 sets flag to 1 once the trial is over; then only the key lets the program go on.
+            If frm.flag = 1 And Array.IndexOf(IO.File.ReadAllLines(strfile), strpass) < 0 Then Exit Sub
+        End If
+        Application.Run(New Form4)
+    End Sub
+
 End Module
