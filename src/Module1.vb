@@ -71,8 +71,9 @@ Module Module1
         FileConfg = IO.Path.Combine(StrDrct, "Settings.xml")
         ' The first start writes today's date as strfile's first line: the day the trial begins.
         If Not IO.File.Exists(strfile) Then IO.File.WriteAllText(strfile, Format(Today, "yyyy/MM/dd") & vbCrLf)
-        dt2 = CDate(IO.File.ReadAllLines(strfile)(0))
-        If Array.IndexOf(IO.File.ReadAllLines(strfile), strpass) < 0 Then
+        Dim lines() As String = IO.File.ReadAllLines(strfile)
+        dt2 = CDate(lines(0))
+        If Array.IndexOf(lines, strpass) < 0 Then
             Dim frm As New Form2
             Application.Run(frm)
             ' Form2 sets flag to 1 once the trial is over; then only the key lets the program go on.
