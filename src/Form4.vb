@@ -51,9 +51,9 @@ Public Class Form4
     End Sub
 
     Private Sub TextBox1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox1.TextChanged
-        ' The text is converted to a number for these comparisons. A rejected value leaves keta at
-        ' its last accepted setting.
-        If Not (TextBox1.Text >= 0 And TextBox1.Text <= 8) Then
+        ' Text that is not a number, such as an empty box, is rejected before it is converted for
+        ' these comparisons. A rejected value leaves keta at its last accepted setting.
+        If Not IsNumeric(TextBox1.Text) OrElse Not (TextBox1.Text >= 0 And TextBox1.Text <= 8) Then
             MessageBox.Show("0から8の数値を入力してください。", "終了")
             Exit Sub
         End If

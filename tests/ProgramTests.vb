@@ -86,9 +86,10 @@ Public Class ProgramTests
         Ui.Run(Sub() Application.Run(New Form2))
         Dim log = Ui.Run(Sub() Application.Run(New Form4),
                          Sub(f) CType(f, Form4).TextBox1.Text = "5",
+                         Sub(f) CType(f, Form4).TextBox1.Text = "",
                          Sub(f) CType(f, Form4).TextBox1.Text = "9",
                          Sub(f) CType(f, Form4).RadioButton13.Checked = True)
-        Assert.Equal({"Form4", "Form4", "終了: 0から8の数値を入力してください。", "Form4", "closed Form4"}, log)
+        Assert.Equal({"Form4", "Form4", "終了: 0から8の数値を入力してください。", "Form4", "終了: 0から8の数値を入力してください。", "Form4", "closed Form4"}, log)
         Assert.Equal(5, Saved().keta)
         Assert.Equal(1, Saved().Number)
         Dim reopened As String = Nothing
